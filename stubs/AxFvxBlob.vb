@@ -57,7 +57,7 @@ Namespace AxFVXCOMBLOBLib
                 Dim id As Integer = start + 1
                 Dim pixels As List(Of Integer) = Flood(w, h, start, lab, id, ofColor, True)
                 Dim xMin As Integer = w, yMin As Integer = h, xMax As Integer = -1, yMax As Integer = -1
-                Dim sx, sy, sxx, syy, sxy As Double
+                Dim sx As Double = 0, sy As Double = 0, sxx As Double = 0, syy As Double = 0, sxy As Double = 0
                 Dim key As Long = Long.MaxValue
                 Dim blob As New FvBlobResult With {.area = pixels.Count}
                 For Each p As Integer In pixels

@@ -11,7 +11,6 @@ Namespace AxFVXCOMDISPLAYEXLib
 
         Public Sub New()
             Visible = True
-            DoubleBuffered = True
         End Sub
 
         Public Sub CreateDisplay()

@@ -124,4 +124,94 @@ Public Class JobTests
         Dim said As List(Of String) = Answer(Sub() Raise(form, "btnSaveImage_Click"), PickFile(saveDialog, "/proc/saved.dat"))
         Assert.StartsWith("保存失敗: 保存に失敗しました。(ErrCode=", said.Single())
     End Sub
+
+    <Fact>
+    Public Sub Job7_RegionDraggedBackwardsBoundsTheNextMeasure()
+        Dim form As frmMain = Loaded(MakeBmp("scene", 512, 480, 8, AddressOf Scene))
+        Dim said As List(Of String) = Answer(Sub() Raise(form, "btnExeRegion_Click"),
+                                             Sub(f)
+                                                 Dim view As Control = f.Controls.OfType(Of AxFVXCOMDISPLAYEXLib.AxFvxDisplayEx)().Single()
+                                                 Dim mouse As Action(Of String, Integer, Integer) = Sub(name, x, y) GetType(Control).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(view, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+                                                 mouse("OnMouseDown", 420, 420)
+                                                 mouse("OnMouseMove", 290, 190)
+                                                 f.AcceptButton.PerformClick()
+                                             End Sub)
+        Assert.Equal({290.0, 190.0, 420.0, 420.0}, {form.m_ExeRegion.xs, form.m_ExeRegion.ys, form.m_ExeRegion.xe, form.m_ExeRegion.ye})
+        Raise(form, "btnExecute_Click")
+        Assert.Contains("検出個数 : 2", Ctl(Of TextBox)(form, "txtResult").Text)
+
+        Answer(Sub() Raise(form, "btnExeRegion_Click"), Sub(f) f.CancelButton.PerformClick())
+        Assert.Equal({290.0, 190.0, 420.0, 420.0}, {form.m_ExeRegion.xs, form.m_ExeRegion.ys, form.m_ExeRegion.xe, form.m_ExeRegion.ye})
+    End Sub
+
+    <Fact>
+    Public Sub Job8_MeasureGivesTheDistanceOfTheTwoLargestBlobs()
+        Dim form As frmMain = Loaded(MakeBmp("scene", 512, 480, 8, AddressOf Scene))
+        Assert.Empty(Answer(Sub() Raise(form, "btnExecute_Click")))
+        Dim lines As String() = Ctl(Of TextBox)(form, "txtResult").Text.Split({vbCrLf}, StringSplitOptions.None)
+        Assert.Matches("^処理時間 : [0-9]+\.[0-9]{2}ms$", lines(0))
+        Assert.Equal({"検出個数 : 3", "", "重心座標1 ( 69.5 , 79.5 )", "重心座標2 ( 314.5 , 214.5 )", "距離 : 279.73"}, lines.Skip(1))
+    End Sub
+
+    <Fact>
+    Public Sub Job8_MeasureAppliesLimitsColourOrderAndBorderRule()
+        Dim form As frmMain = Loaded(MakeBmp("scene", 512, 480, 8, AddressOf Scene))
+        Dim result As TextBox = Ctl(Of TextBox)(form, "txtResult")
+        Dim measure As Func(Of List(Of String)) = Function() Answer(Sub() Raise(form, "btnExecute_Click"))
+
+        Ctl(Of TextBox)(form, "txtMinSize").Text = "0"
+        Assert.Equal({"パラメータエラー: 最小面積値は1以上の数値を設定してください"}, measure())
+        Ctl(Of TextBox)(form, "txtMinSize").Text = "245760"
+        Assert.Equal({"パラメータエラー: 最小面積値＜最大面積値となるよう設定してください"}, measure())
+        Ctl(Of TextBox)(form, "txtMinSize").Text = "1000"
+        Assert.Equal({"エラー: ブローブが2つ以上見つかりませんでした｡"}, measure())
+        Assert.EndsWith("検出個数 : 1", result.Text)
+
+        'D (4画素) は下限1で、縁に接する E は範囲接触許可で加わる
+        Ctl(Of TextBox)(form, "txtMinSize").Text = "1"
+        Ctl(Of CheckBox)(form, "chkWndTouch").Checked = True
+        measure()
+        Assert.Contains("検出個数 : 5", result.Text)
+
+        'WHITE: 背景は縁に接するので、A の二つの穴
+        Ctl(Of CheckBox)(form, "chkWndTouch").Checked = False
+        Ctl(Of ComboBox)(form, "cmbColor").SelectedIndex = 1
+        measure()
+        Assert.Contains("検出個数 : 2", result.Text)
+        Assert.EndsWith("距離 : 35.36", result.Text)
+
+        '右下から上へ走査する順 (3) では C が0番
+        Ctl(Of ComboBox)(form, "cmbColor").SelectedIndex = 0
+        Raise(form, "rbtArrange_Click", Ctl(Of RadioButton)(form, "rbtArrange3"))
+        measure()
+        Dim first As New FVDATASLib.FvBlobResult
+        Ctl(Of AxFVXCOMBLOBLib.AxFvxBlob)(form, "AxFvxBlob1").GetResult(0, first)
+        Assert.Equal({404.5, 404.5}, {first.center_x, first.center_y})
+    End Sub
+
+    <Fact>
+    Public Sub Job9_ClearEmptiesTheOverlayAndTheResult()
+        Dim form As frmMain = Loaded(MakeBmp("scene", 512, 480, 8, AddressOf Scene))
+        Dim coloured As Func(Of Integer) = Function()
+                                               Dim picture As Bitmap = Shot(form)
+                                               Dim side As Integer = CInt(480 * Math.Min(picture.Width / 512, picture.Height / 480))
+                                               Return Enumerable.Range(0, side * side).Count(Function(i) picture.GetPixel(i Mod side, i \ side).GetSaturation() > 0.5)
+                                           End Function
+        Raise(form, "btnExecute_Click")
+        Assert.NotEqual(0, coloured())
+        Raise(form, "btnClear_Click")
+        Assert.Equal(0, coloured())
+        Assert.Equal("", Ctl(Of TextBox)(form, "txtResult").Text)
+    End Sub
+
+    <Fact>
+    Public Sub Job10_ResizingKeepsTheResultBoxUnderTheDisplay()
+        Dim form As frmMain = Behind()
+        Dim display As Control = Ctl(Of Control)(form, "AxFvxDisplayEx1")
+        Dim result As TextBox = Ctl(Of TextBox)(form, "txtResult")
+        form.Size = New Size(form.Width + 40, form.Height - 30)
+        Assert.Equal(form.Width - display.Left - 20, display.Width)
+        Assert.Equal(form.Height - display.Top - result.Height - 55, display.Height)
+        Assert.Equal({display.Width, display.Bottom + 10}, {result.Width, result.Top})
+    End Sub
 End Class
