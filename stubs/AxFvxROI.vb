@@ -39,7 +39,7 @@ Namespace AxFVXCOMROILib
             view.DrawImage(img)
             view.DrawData(0, dragged)
             AddHandler view.MouseDown, Sub(sender, e)
-                                           dragged.xs = e.X : dragged.ys = e.Y
+                                           dragged.xs = e.X : dragged.ys = e.Y : dragged.xe = e.X : dragged.ye = e.Y
                                        End Sub
             AddHandler view.MouseMove, Sub(sender, e)
                                            If e.Button <> MouseButtons.Left Then Return
