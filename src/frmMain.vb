@@ -57,10 +57,12 @@ Public Class frmMain
                 'デバイスオープン
                 Try
                     AxFvxVideo1.OpenDevice()
+                    ' Set once the device is open, so that CloseDevice runs even when the first grab fails.
+                    m_blnVideoOpened = True
                 Catch exp
                     AxFvxVideo1.GetErrReport(intErrCode)
                     MsgBox("キャプチャボードのオープンに失敗しました｡ ErrCode = " & intErrCode.ToString & vbCrLf & "画像ファイルのみの利用になります。", MsgBoxStyle.Exclamation, "エラー")
-                    Exit Sub
+                    GoTo InitDisplay
                 End Try
                 System.Threading.Thread.Sleep(350)
 
@@ -72,18 +74,18 @@ Public Class frmMain
                 Catch exp
                     AxFvxVideo1.GetErrReport(intErrCode)
                     MsgBox("ビデオの取込に失敗しました｡ ErrCode = " & intErrCode.ToString & vbCrLf & "画像ファイルのみの利用になります。", MsgBoxStyle.Exclamation, "エラー")
-                    Exit Sub
+                    GoTo InitDisplay
                 End Try
 
-                ' Set only after both the open and the first grab succeed, so the grab button and
-                ' CloseDevice depend on a working device.
-                m_blnVideoOpened = True
+                ' Enabled only after both the open and the first grab succeed.
                 btnGrab.Enabled = True
             End If
         Else
             End
         End If
 
+        ' A failed open or grab comes on here: the program goes on with image files only.
+InitDisplay:
         '表示枠の作成
         AxFvxDisplayEx1.CreateDisplay()
         'オリジナル画像表示
