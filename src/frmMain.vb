@@ -1,7 +1,7 @@
 Public Class frmMain
     Public m_ExeRegion As New FVDATASLib.FvRectangle           '処理範囲
     Public m_intArrange As Integer
-    Public m_blnFlag As Boolean = False
+    Public m_blnInitialized As Boolean = False
     Private m_blnVideoOpened As Boolean
     Private m_strVideoConfFilePath As String
     Private m_strDirectory As String
@@ -97,7 +97,7 @@ InitDisplay:
         AxFvxDisplayEx1.DrawImage(AxFvxImageBin.GetOcx)
 
         '初期化完了
-        m_blnFlag = True
+        m_blnInitialized = True
     End Sub
     Private Sub frmMain_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim size As Size
@@ -268,7 +268,7 @@ InitDisplay:
         End If
 
         '初期化完了時
-        If m_blnFlag = True Then
+        If m_blnInitialized = True Then
             'オリジナル画像を2値化画像に変換
             AxFvxChangeImage1.FixedLevel(AxFvxImageOrg.GetOcx, AxFvxImageBin.GetOcx, intBinLevel)
             '2値化画像の表示

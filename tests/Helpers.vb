@@ -81,7 +81,7 @@ Module Helpers
         Ctl(Of ComboBox)(form, "cmbColor").Items.AddRange({"BLACK", "WHITE"})
         Ctl(Of ComboBox)(form, "cmbColor").SelectedIndex = 0
         form.m_ExeRegion.xs = -1 : form.m_ExeRegion.ys = -1 : form.m_ExeRegion.xe = -1 : form.m_ExeRegion.ye = -1
-        form.m_blnFlag = True
+        form.m_blnInitialized = True
         Return form
     End Function
 
