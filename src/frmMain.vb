@@ -6,7 +6,7 @@ Public Class frmMain
     Private m_strVideoConfFilePath As String
     Private m_strDirectory As String
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim dlg1 As New frmSelectVideoConfFile
+        Dim dlgVideoConf As New frmSelectVideoConfFile
         Dim dlg3 As New frmLicence
         Dim intErrCode As Integer
         Dim exp As Exception
@@ -46,8 +46,8 @@ Public Class frmMain
             m_strVideoConfFilePath = ""
             ' Only reached when the licence dialog returns Yes; any other answer ends the program.
             ' Cancelling here leaves the path empty and the tool works with image files only.
-            If dlg1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                m_strVideoConfFilePath = dlg1.strVideoConfFilePath
+            If dlgVideoConf.ShowDialog = Windows.Forms.DialogResult.OK Then
+                m_strVideoConfFilePath = dlgVideoConf.strVideoConfFilePath
             End If
 
             '画像入力部の準備
