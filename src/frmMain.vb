@@ -340,7 +340,7 @@ InitDisplay:
         Dim ErrCode As Integer
         Dim point As New FVDATASLib.FvPoint
         Dim maximum As New FVDATASLib.FvBlobResult
-        Dim minimum As New FVDATASLib.FvBlobResult
+        Dim secondLargest As New FVDATASLib.FvBlobResult
         Dim line As New FVDATASLib.FvLineSegment
         Dim dDistance As Double
         Dim i As Integer
@@ -388,23 +388,23 @@ InitDisplay:
                 If resultBlob.area > maximum.area Then
                     ' Demote the old largest before overwriting it; swapping these two calls would
                     ' lose it and leave the second largest wrong.
-                    Call CopyBlobResult(minimum, maximum)
+                    Call CopyBlobResult(secondLargest, maximum)
                     Call CopyBlobResult(maximum, resultBlob)
-                ElseIf resultBlob.area > minimum.area Then
-                    Call CopyBlobResult(minimum, resultBlob)
+                ElseIf resultBlob.area > secondLargest.area Then
+                    Call CopyBlobResult(secondLargest, resultBlob)
                 End If
             Next
             line.xs = maximum.center_x
             line.ys = maximum.center_y
-            line.xe = minimum.center_x
-            line.ye = minimum.center_y
+            line.xe = secondLargest.center_x
+            line.ye = secondLargest.center_y
             AxFvxDisplayEx1.PenColor = System.Drawing.Color.FromArgb(255, 0, 0)
             AxFvxDisplayEx1.DrawData(0, line)
             ' Plain Euclidean distance between the two centroids, e.g. (10,20) and (13,24) give
             ' sqrt(9+16) = 5.00.
-            dDistance = Math.Sqrt(((maximum.center_x - minimum.center_x) ^ 2 + (maximum.center_y - minimum.center_y) ^ 2))
+            dDistance = Math.Sqrt(((maximum.center_x - secondLargest.center_x) ^ 2 + (maximum.center_y - secondLargest.center_y) ^ 2))
             txtResult.Text += vbCrLf & vbCrLf & "重心座標1 ( " & Format(maximum.center_x, "0.0") & " , " & Format(maximum.center_y, "0.0") & " )" & vbCrLf & _
-                                  "重心座標2 ( " & Format(minimum.center_x, "0.0") & " , " & Format(minimum.center_y, "0.0") & " )" & vbCrLf & _
+                                  "重心座標2 ( " & Format(secondLargest.center_x, "0.0") & " , " & Format(secondLargest.center_y, "0.0") & " )" & vbCrLf & _
                                   "距離 : " & Format(dDistance, "0.00")
         Else
             MsgBox("ブローブが2つ以上見つかりませんでした｡", MsgBoxStyle.Exclamation, "エラー")
@@ -415,7 +415,7 @@ InitDisplay:
     End Sub
 
     ''' <summary>
-    ''' Copies every field one by one so that maximum and minimum keep their values when GetResult
+    ''' Copies every field one by one so that maximum and secondLargest keep their values when GetResult
     ''' refills resultBlob on the next pass.
     ''' </summary>
     Sub CopyBlobResult(ByRef pDst As FVDATASLib.FvBlobResult, ByRef pSrc As FVDATASLib.FvBlobResult)
