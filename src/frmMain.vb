@@ -294,9 +294,8 @@ InitDisplay:
 
     '============================= private method
     Private Function ApplyChanges()
-        ' Declared as Object so the caller's comparison with -1 works; -1 means a parameter was
-        ' rejected and nothing was applied to the blob tool.
-        Dim intRet As Object = -1
+        ' -1 means a parameter was rejected and nothing was applied to the blob tool.
+        Dim intRet As Integer = -1
         Dim intMaxSize As Integer
         Dim intMinSize As Integer
 
